@@ -395,5 +395,19 @@ Partial Public Class FrmMain
         If ConnectionStateString = "Not Connected." Then Return False Else Return True
     End Function
 
+    ''' <summary>
+    ''' Adds an item named ItemName to LstView, with icon IconIndex of FileName when one can be
+    ''' taken from that file.
+    ''' </summary>
+    Private Sub GetIconFromFile(ByVal ImgList As ImageList, ByVal LstView As ListView, ByVal FileName As String, ByVal IconIndex As Integer, ByVal ItemName As String)
+        Dim hIcon As IntPtr = ExtractIcon(IntPtr.Zero, FileName, IconIndex)
+        If hIcon.ToInt32 <> 0 Then
+            ImgList.Images.Add(System.Drawing.Icon.FromHandle(hIcon).ToBitmap)
+            LstView.Items.Add(ItemName, ImgList.Images.Count - 1)
+        Else
+            LstView.Items.Add(ItemName)
+        End If
+    End Sub
+
 
 End Class

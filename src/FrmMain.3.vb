@@ -197,6 +197,71 @@ Partial Public Class FrmMain
         End Try
 
     End Sub
+    Public Sub SaveOEMXP(ByVal StrFilename As String)
+        Try
+            ' The line order is the one OpenOEMXP reads: lines 2, 3, 6, 8 and 9.
+            Dim fsw As StreamWriter = New StreamWriter(StrFilename, False)
+            fsw.WriteLine("[General]")
+            fsw.WriteLine("Manufacturer=" & TxtManufacturer.Text)
+            fsw.WriteLine("Model=" & TxtModel.Text)
+            fsw.WriteLine("")
+            fsw.WriteLine("[Support Information]")
+            fsw.WriteLine("Line1=" & TxtWebsite.Text)
+            fsw.WriteLine("Line2=")
+            fsw.WriteLine("Line3=" & TxtTime.Text)
+            fsw.WriteLine("Line4=" & TxtPhone.Text)
+            fsw.Close()
+        Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, "Winguggle", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Decodes the product key held in the DigitalProductId value of "windows", "officeNN" or
+    ''' "works". Returns "" when there is no such value.
+    ''' </summary>
+    Public Function GetWindowsCDKey(ByVal Product As String) As String
+        Const KeyChars As String = "BCDFGHJKMPQRTVWXY2346789"
+        Dim rk As RegistryKey
+        Dim DigitalProductId As Byte() = Nothing
+        Try
+            If Product = "windows" Then
+                DigitalProductId = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows NT\CurrentVersion", "DigitalProductId", Nothing)
+            Else
+                If Product = "works" Then
+                    rk = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Works\Registration")
+                Else
+                    rk = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office\" & Mid(Product, 7) & ".0\Registration")
+                End If
+                If rk IsNot Nothing Then
+                    For Each SubKeyName As String In rk.GetSubKeyNames
+                        DigitalProductId = rk.OpenSubKey(SubKeyName).GetValue("DigitalProductId", Nothing)
+                        If DigitalProductId IsNot Nothing Then Exit For
+                    Next
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, "WinGuggle", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        If DigitalProductId Is Nothing Then Return ""
+
+        ' The key is 15 bytes from offset 52, read as one number in base 24.
+        Dim KeyBytes(14) As Byte
+        Array.Copy(DigitalProductId, 52, KeyBytes, 0, 15)
+        Dim Key As String = ""
+        For i As Integer = 24 To 0 Step -1
+            Dim Current As Integer = 0
+            For j As Integer = 14 To 0 Step -1
+                Current = Current * 256 + KeyBytes(j)
+                KeyBytes(j) = Current \ 24
+                Current = Current Mod 24
+            Next
+            Key = KeyChars.Chars(Current) & Key
+            If i Mod 5 = 0 And i <> 0 Then Key = "-" & Key
+        Next
+        Return Key
+    End Function
+
     Public Function ReadUserInfo() As Boolean
         Dim RegOwner As String
         Dim RegOrg As String
@@ -356,9 +421,9 @@ Partial Public Class FrmMain
     Private Sub BtnAddOem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAddOem.Click
         ' Places the picture browser 169 pixels below and 34 pixels left of this form's top-left
         ' corner, owned by this form.
-        frmPictureBrowser.Top = Me.Top + 169
-        frmPictureBrowser.Left = Me.Left - 34
-        frmPictureBrowser.Show(Me)
+        frmBrowser.Top = Me.Top + 169
+        frmBrowser.Left = Me.Left - 34
+        frmBrowser.Show(Me)
     End Sub
 
     Private Sub BtnOEM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnOEM.Click
@@ -418,5 +483,57 @@ Partial Public Class FrmMain
 
 
         MessageBox.Show("Saved!", "WinGuggle", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub BtnCopy2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCopy2.Click
+        Try
+            My.Computer.Clipboard.SetText(TxtKey2.Text)
+            MessageBox.Show("Copied to Clipboard! Press Ctrl+V to Paste", "WinGuggle", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, "WinGuggle", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub BtnBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBackup.Click
+        SaveOEMorig(AppDomain.CurrentDomain.BaseDirectory & "oem.ini", TxtLogo.Text, TxtManufacturer.Text, TxtModel.Text, TxtWebsite.Text, TxtTime.Text, TxtPhone.Text, "1")
+        MessageBox.Show("The OEM Information is backed up.", "WinGuggle", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub BtnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReset.Click
+        Try
+            OpenOEMBackup(AppDomain.CurrentDomain.BaseDirectory & "oem.ini")
+            Call SaveOEMInfo()
+            Call InitialTxtState()
+            Call ReadOEMInfo()
+        Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, "WinGuggle", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub BtnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRemove.Click
+        Try
+            If MessageBox.Show("Do you want to remove the OEM Information? Click NO to Cancel.", "WinGuggle", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                TxtLogo.Text = ""
+                TxtManufacturer.Text = ""
+                TxtModel.Text = ""
+                TxtWebsite.Text = ""
+                TxtTime.Text = ""
+                TxtPhone.Text = ""
+                Call SaveOEMInfo()
+                PictOEMlogo.ImageLocation = AppDomain.CurrentDomain.BaseDirectory & "icons\nooemlogo.png"
+                BtnAddOem.Text = "Add"
+                Call InitialTxtState()
+            End If
+        Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, "WinGuggle", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub BtnSupport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSupport.Click
+        Try
+            Shell("notepad " & System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMINFO.ini", vbNormalFocus)
+        Catch ex As Exception
+            MessageBox.Show("Error: " & ex.Message, "WinBubble", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 End Class

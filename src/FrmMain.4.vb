@@ -96,6 +96,12 @@ ByVal pszSizeBuff As String, ByVal cchMaxSizeChars As Integer) As Integer
     End Function
   End Structure
 
+  Private Declare Function ExtractIcon Lib "shell32.dll" ( _
+ByVal hInst As IntPtr, ByVal lpszExeFileName As String, ByVal nIconIndex As Integer) As IntPtr
+
+  Private Declare Function InternetGetConnectedState Lib "wininet.dll" ( _
+ByRef lpdwFlags As Long, ByVal dwReserved As Long) As Boolean
+
 #End Region
 
 End Class
