@@ -139,6 +139,8 @@ End Module
 
 ''' <summary>The program started once for all tests, its agreement prompt answered Yes.</summary>
 Public Class StartedProgram
+    Implements IDisposable
+
     Public ReadOnly Prompts As New List(Of String)
     Public ReadOnly BackupAfterStart As String()
 
@@ -155,6 +157,10 @@ Public Class StartedProgram
             Return Read(Function() Global.WinGuggle.My.MyProject.Forms.FrmMain)
         End Get
     End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Run(Sub() Application.ExitThread())
+    End Sub
 End Class
 
 <CollectionDefinition("Program")>

@@ -1,0 +1,58 @@
+Imports System.IO
+
+<Collection("Program")>
+Public Class PickerTests
+    Private ReadOnly Main As WinGuggle.FrmMain
+
+    Public Sub New(ByVal program As StartedProgram)
+        Main = program.Main
+    End Sub
+
+    <Fact>
+    Public Sub PickerPagesByFiveAndSelectsTheClickedLogo()
+        Dim pictures As String = Path.Combine(Path.GetTempPath(), "winguggle-pictures")
+        Directory.CreateDirectory(pictures)
+        For i As Integer = 1 To 6
+            Using picture As New Bitmap(4, 4)
+                picture.Save(Path.Combine(pictures, "logo" & i & ".bmp"), Imaging.ImageFormat.Bmp)
+            End Using
+        Next
+        Run(Sub()
+                Main.TabControl1.SelectedTab = Main.TabPage2
+                Main.BtnAddOem.Text = "Add"
+                Main.BtnAddOem.PerformClick()
+            End Sub)
+        Dim picker As WinGuggle.frmBrowser = Read(Function() Global.WinGuggle.My.MyProject.Forms.frmBrowser)
+
+        ' "change the path": the folder dialog is answered OK with the folder already chosen.
+        WhenShown(Click("OK"))
+        Run(Sub()
+                picker.fBrowse.SelectedPath = pictures
+                Raise(picker.LinkLabel1, "LinkClicked", New LinkLabelLinkClickedEventArgs(picker.LinkLabel1.Links(0)))
+            End Sub)
+        Assert.Equal(0, Read(Function() picker.pctlogon.Tag))
+        Assert.Equal(4, Read(Function() picker.pctlogon5.Tag))
+
+        Run(Sub() picker.btnRight.PerformClick())
+        Assert.Equal(5, Read(Function() picker.pctlogon.Tag))
+        Run(Sub() picker.BtnLeft.PerformClick())
+        Assert.Equal(0, Read(Function() picker.pctlogon.Tag))
+
+        Run(Sub()
+                Raise(picker.pctlogon2, "Click")
+                picker.BtnSet.PerformClick()
+            End Sub)
+        Dim chosen As String = Read(Function() CStr(picker.pctlogon2.Image.Tag))
+        Assert.StartsWith(pictures, chosen)
+        Assert.Equal(chosen, Read(Function() Main.TxtLogo.Text))
+        Assert.True(Read(Function() Main.BtnApply.Enabled))
+        Assert.Equal("Change", Read(Function() Main.BtnAddOem.Text))
+        Assert.False(Read(Function() picker.Visible))
+
+        Run(Sub()
+                picker.Close()
+                Main.ReadOEMInfo()
+                Main.InitialTxtState()
+            End Sub)
+    End Sub
+End Class
