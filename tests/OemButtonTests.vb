@@ -6,6 +6,7 @@ Public Class OemButtonTests
     Private ReadOnly Main As WinGuggle.FrmMain
 
     Public Sub New(ByVal program As StartedProgram)
+        Forget()
         Main = program.Main
         Run(Sub() Main.TabControl1.SelectedTab = Main.TabPage2)
     End Sub

@@ -5,6 +5,7 @@ Public Class PickerTests
     Private ReadOnly Main As WinGuggle.FrmMain
 
     Public Sub New(ByVal program As StartedProgram)
+        Forget()
         Main = program.Main
     End Sub
 

@@ -5,6 +5,7 @@ Public Class StartTests
     Private ReadOnly Program As StartedProgram
 
     Public Sub New(ByVal program As StartedProgram)
+        Forget()
         Me.Program = program
     End Sub
 
