@@ -3,11 +3,10 @@ Imports Microsoft.Win32
 
 <Collection("Program")>
 Public Class OemButtonTests
-    Private ReadOnly Main As WinGuggle.FrmMain
+    Inherits ProgramTest
 
     Public Sub New(ByVal program As StartedProgram)
-        Forget()
-        Main = program.Main
+        MyBase.New(program)
         Run(Sub() Main.TabControl1.SelectedTab = Main.TabPage2)
     End Sub
 

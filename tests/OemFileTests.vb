@@ -2,11 +2,10 @@ Imports System.IO
 
 <Collection("Program")>
 Public Class OemFileTests
-    Private ReadOnly Main As WinGuggle.FrmMain
+    Inherits ProgramTest
 
     Public Sub New(ByVal program As StartedProgram)
-        Forget()
-        Main = program.Main
+        MyBase.New(program)
     End Sub
 
     Private Function Fields() As String()

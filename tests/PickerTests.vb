@@ -2,11 +2,10 @@ Imports System.IO
 
 <Collection("Program")>
 Public Class PickerTests
-    Private ReadOnly Main As WinGuggle.FrmMain
+    Inherits ProgramTest
 
     Public Sub New(ByVal program As StartedProgram)
-        Forget()
-        Main = program.Main
+        MyBase.New(program)
     End Sub
 
     <Fact>

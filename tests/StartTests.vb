@@ -2,11 +2,10 @@ Imports Microsoft.Win32
 
 <Collection("Program")>
 Public Class StartTests
-    Private ReadOnly Program As StartedProgram
+    Inherits ProgramTest
 
     Public Sub New(ByVal program As StartedProgram)
-        Forget()
-        Me.Program = program
+        MyBase.New(program)
     End Sub
 
     ''' <summary>Starts the main form again, as a later run of the program does.</summary>
@@ -25,7 +24,7 @@ Public Class StartTests
     Public Sub FirstStartAsksForTheAgreementAndRecordsItLaterStartsDoNot()
         Assert.Equal({"DISCLAIMER"}, Program.Prompts)
         Assert.Equal("1", Program.BackupAfterStart.Last())
-        Assert.StartsWith("Windows 7 Professional", Read(Function() Program.Main.Label17.Text))
+        Assert.StartsWith("Windows 7 Professional", Read(Function() Main.Label17.Text))
 
         Dim asked As New List(Of String)
         Dim later As WinGuggle.FrmMain = StartAgain(asked)
@@ -35,7 +34,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub WindowsKeyIsDecodedAndAnEmptyOneIsNotAvailable()
-        Assert.Equal(WindowsKey, Read(Function() Program.Main.TxtKey.Text))
+        Assert.Equal(WindowsKey, Read(Function() Main.TxtKey.Text))
 
         Dim version As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows NT\CurrentVersion"
         Registry.SetValue(version, "DigitalProductId", New Byte(163) {})
@@ -51,6 +50,6 @@ Public Class StartTests
     <Fact>
     Public Sub OfficeKeyIsFoundUnderTheFirstInstalledVersion()
         Assert.Null(Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office\15.0"))
-        Assert.Equal(OfficeKey, Read(Function() Program.Main.TxtKey2.Text))
+        Assert.Equal(OfficeKey, Read(Function() Main.TxtKey2.Text))
     End Sub
 End Class

@@ -163,6 +163,18 @@ Public Class StartedProgram
     End Sub
 End Class
 
+''' <summary>A test of the started program; it begins with no dialog answers left by another.</summary>
+Public MustInherit Class ProgramTest
+    Protected ReadOnly Program As StartedProgram
+    Protected ReadOnly Main As WinGuggle.FrmMain
+
+    Protected Sub New(ByVal program As StartedProgram)
+        Forget()
+        Me.Program = program
+        Main = program.Main
+    End Sub
+End Class
+
 <CollectionDefinition("Program")>
 Public Class ProgramCollection
     Implements ICollectionFixture(Of StartedProgram)
