@@ -504,7 +504,7 @@ Partial Public Class FrmMain
             OpenOEMBackup(AppDomain.CurrentDomain.BaseDirectory & "oem.ini")
             Call SaveOEMInfo()
             Call InitialTxtState()
-            Call ReadOEMInfo()
+            BtnAddOem.Text = If(ReadOEMInfo(), "Change", "Add")
         Catch ex As Exception
             MessageBox.Show("Error: " & ex.Message, "WinGuggle", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

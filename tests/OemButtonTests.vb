@@ -23,23 +23,38 @@ Public Class OemButtonTests
     End Sub
 
     <Fact>
-    Public Sub ResetBringsBackWhatBackupSaved()
+    Public Sub OemAndWinverStartTheirProgramsWithNoErrorBox()
+        Dim seen As New List(Of String)
+        WhenShown(Click("OK", seen))
+        Run(Sub() Main.BtnOEM.PerformClick())
+        Run(Sub() Main.BtnWinver.PerformClick())
+        Assert.Empty(seen)
+        Forget()
+    End Sub
+
+    <Fact>
+    Public Sub ResetAfterRemoveBringsBackWhatBackupSavedAndItsLogo()
+        Dim logo As String = TempLogo()
         Run(Sub()
+                Main.TxtLogo.Text = logo
                 Main.TxtManufacturer.Text = "Backed Up Maker"
                 Main.TxtPhone.Text = "555-0111"
             End Sub)
-        WhenShown(Click("OK"))
+        WhenShown(Click("OK"), Click("Yes"))
         Run(Sub() Main.BtnBackup.PerformClick())
-        Run(Sub()
-                Main.TxtManufacturer.Text = "Changed Maker"
-                Main.TxtPhone.Text = ""
-            End Sub)
+        Run(Sub() Main.BtnRemove.PerformClick())
+        Assert.Equal("Add", Read(Function() Main.BtnAddOem.Text))
 
         Run(Sub() Main.BtnReset.PerformClick())
+        Assert.Equal(logo, Registry.GetValue(OemKey, "logo", Nothing))
         Assert.Equal("Backed Up Maker", Registry.GetValue(OemKey, "Manufacturer", Nothing))
         Assert.Equal("555-0111", Registry.GetValue(OemKey, "SupportPhone", Nothing))
         Assert.Equal("Backed Up Maker", Read(Function() Main.TxtManufacturer.Text))
+        Assert.Equal("Change", Read(Function() Main.BtnAddOem.Text))
+        Assert.Equal(logo, Read(Function() Main.PictOEMlogo.ImageLocation))
         ResetMachine()
+        Run(Sub() Main.ReadOEMInfo())
+        File.Delete(logo)
     End Sub
 
     <Fact>
@@ -61,10 +76,7 @@ Public Class OemButtonTests
 
     <Fact>
     Public Sub ApplyOnOlderWindowsWritesOemInfoIniAndTheLogo()
-        Dim logo As String = Path.GetTempFileName()
-        Using picture As New Bitmap(4, 4)
-            picture.Save(logo, Imaging.ImageFormat.Bmp)
-        End Using
+        Dim logo As String = TempLogo()
         Dim productName As String = Read(Function() Main.Label17.Text)
         Run(Sub()
                 Main.Label17.Text = "Microsoft Windows XP"

@@ -46,6 +46,11 @@ Public Class OemFileTests
         Run(Sub() Main.OpenOEMXP(ini))
         Assert.False(Read(Function() Main.TxtWebsite.Enabled Or Main.TxtTime.Enabled Or Main.TxtPhone.Enabled))
         Assert.True(Read(Function() Main.BtnSupport.Visible))
+        Dim seen As New List(Of String)
+        WhenShown(Click("OK", seen))
+        Run(Sub() Main.BtnSupport.PerformClick())
+        Assert.Empty(seen)
+        Forget()
 
         ' A file that fits unlocks them again: the line count starts over for each file.
         File.WriteAllLines(ini, {"[General]", "Manufacturer=Maker"})

@@ -108,6 +108,15 @@ Public Module Ui
             .Invoke(target, New Object() {If(args, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>A small .bmp logo in a new temporary file.</summary>
+    Public Function TempLogo() As String
+        Dim logo As String = IO.Path.GetTempFileName()
+        Using picture As New Bitmap(4, 4)
+            picture.Save(logo, Imaging.ImageFormat.Bmp)
+        End Using
+        Return logo
+    End Function
+
     ''' <summary>A DigitalProductId that holds key in its 15 bytes from offset 52.</summary>
     Public Function DigitalProductId(ByVal key As String) As Byte()
         Dim id(163) As Byte
