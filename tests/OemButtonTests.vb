@@ -29,7 +29,6 @@ Public Class OemButtonTests
         Run(Sub() Main.BtnOEM.PerformClick())
         Run(Sub() Main.BtnWinver.PerformClick())
         Assert.Empty(seen)
-        Forget()
     End Sub
 
     <Fact>
