@@ -317,6 +317,7 @@ Partial Public Class FrmMain
                     If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "logo", Nothing) <> "" Then
                         rk = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", True)
                         rk.DeleteValue("logo", False)
+                        rk.Close()
                     End If
                     ' The Winsat copy of the logo is set to an empty string rather than deleted.
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winsat\WindowsExperienceIndexOemInfo", "Logo", "")
@@ -332,6 +333,7 @@ Partial Public Class FrmMain
                     If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Manufacturer", Nothing) <> "" Then
                         rk = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", True)
                         rk.DeleteValue("Manufacturer", False)
+                        rk.Close()
                     End If
                 End If
 
@@ -342,6 +344,7 @@ Partial Public Class FrmMain
                     If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Model", Nothing) <> "" Then
                         rk = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", True)
                         rk.DeleteValue("Model", False)
+                        rk.Close()
                     End If
                 End If
 
@@ -352,6 +355,7 @@ Partial Public Class FrmMain
                     If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "SupportURL", Nothing) <> "" Then
                         rk = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", True)
                         rk.DeleteValue("SupportURL", False)
+                        rk.Close()
                     End If
                 End If
 
@@ -362,6 +366,7 @@ Partial Public Class FrmMain
                     If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "SupportHours", Nothing) <> "" Then
                         rk = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", True)
                         rk.DeleteValue("SupportHours", False)
+                        rk.Close()
                     End If
                 End If
 
@@ -372,6 +377,7 @@ Partial Public Class FrmMain
                     If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "SupportPhone", Nothing) <> "" Then
                         rk = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", True)
                         rk.DeleteValue("SupportPhone", False)
+                        rk.Close()
                     End If
                 End If
             Else
@@ -380,8 +386,8 @@ Partial Public Class FrmMain
 
                 End If
                 ' Clears the read-only, hidden and system attributes so the overwrite or delete
-                ' below is not refused. Shell returns without waiting for attrib to finish.
-                Shell("Attrib -r -h -s " & System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMlogo.bmp", vbHide)
+                ' below is not refused. Shell waits for attrib to finish.
+                Shell("Attrib -r -h -s " & System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMlogo.bmp", vbHide, True)
                 If Trim(TxtLogo.Text) = "" Then
                     If File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMlogo.bmp") Then
                         File.Delete(System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMlogo.bmp")
@@ -450,19 +456,16 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub BtnApply_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnApply.Click
-        ' Clears the same attributes on both files before saving. DoEvents only pumps messages and
-        ' does not wait for the attrib processes.
-        Shell("Attrib -r -h -s " & System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMlogo.bmp", vbHide)
-        Shell("Attrib -r -h -s " & System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMinfo.ini", vbHide)
+        ' Clears the same attributes on both files before saving, and waits for attrib so that the
+        ' saves below are not refused.
+        Shell("Attrib -r -h -s " & System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMlogo.bmp", vbHide, True)
+        Shell("Attrib -r -h -s " & System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMinfo.ini", vbHide, True)
         Application.DoEvents()
-        Call SaveOEMInfo()
-        Call SaveUserInfo()
-        Call InitialTxtState()
         Try
             ' The backup is offered only when Label17 text contains "xp" and OEMinfo_orig.ini does
             ' not exist yet, so the question is asked once.
             If InStr(LCase(Label17.Text), "xp") > 0 Then
-                ' This runs after SaveOEMInfo, so the backup holds the values just saved.
+                ' This runs before SaveOEMInfo, so the backup holds the settings that Apply replaces.
                 If Not File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMinfo_orig.ini") Then
                     If MessageBox.Show("WinGuggle detected that there is no Back-up of the OEM Information. Do you want to Back-up the current settings?", "OEM Information", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         If File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMlogo.bmp") Then
@@ -480,6 +483,9 @@ Partial Public Class FrmMain
         Catch ex As Exception
             MessageBox.Show("Error: " & ex.Message, "WinGuggle", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        Call SaveOEMInfo()
+        Call SaveUserInfo()
+        Call InitialTxtState()
 
 
         MessageBox.Show("Saved!", "WinGuggle", MessageBoxButtons.OK, MessageBoxIcon.Information)

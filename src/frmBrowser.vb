@@ -13,9 +13,8 @@ Public Class frmBrowser
 #End Region
     Private Sub btnRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRight.Click
         Try
-            ' The image is assigned before the Tag moves, so a lookup past the end throws first
-            ' and that box keeps its old index. With 7 images, boxes one and two move to 5 and 6,
-            ' and the other three stay on 2 to 4.
+            ' LoadPictures sizes the array in whole pages of five, so all five boxes move, or past
+            ' the last page the first lookup throws and none moves.
             pctlogon.Image = imgBck(Val(pctlogon.Tag) + 5)
             pctlogon.Tag += 5
             pctlogon2.Image = imgBck(Val(pctlogon2.Tag) + 5)
@@ -33,8 +32,7 @@ Public Class frmBrowser
 
     Private Sub BtnLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLeft.Click
         Try
-            ' Mirrors the right-hand paging. Below index 0 the lookup throws, and any boxes
-            ' already shifted stay shifted.
+            ' Mirrors the right-hand paging. Below index 0 the first lookup throws and none moves.
             pctlogon.Image = imgBck(Val(pctlogon.Tag) - 5)
             pctlogon.Tag -= 5
             pctlogon2.Image = imgBck(Val(pctlogon2.Tag) - 5)
@@ -64,17 +62,22 @@ Public Class frmBrowser
         imgcc = 0
         di = New IO.DirectoryInfo(strPath)
         aryFi = di.GetFiles("*.bmp")
-        ' With imgcc at 0 this resizes the array to exactly the number of bitmaps found. Ten files
-        ' give bounds 0 to 9.
-        ReDim Preserve imgBck(0 To imgcc + aryFi.GetUpperBound(0))
+        ' With imgcc at 0 this makes a new array for the bitmaps found, rounded up to whole pages
+        ' of five. Seven files give bounds 0 to 9, and the slots past the last bitmap stay empty.
+        ReDim imgBck(0 To imgcc + aryFi.GetUpperBound(0) + 4 - aryFi.GetUpperBound(0) Mod 5)
         For Each fi In aryFi
-            ' GDI+ keeps each file open for as long as its Image is alive.
-            imgBck(imgcc) = Bitmap.FromFile(fi.FullName)
-            imgBck(imgcc).Tag = fi.FullName
-            imgcc += 1
+            ' GDI+ keeps each file open for as long as its Image is alive. A file that GDI+ cannot
+            ' open is reported and left out.
+            Try
+                imgBck(imgcc) = Bitmap.FromFile(fi.FullName)
+                imgBck(imgcc).Tag = fi.FullName
+                imgcc += 1
+            Catch ex As Exception
+                MessageBox.Show("Error: " & ex.Message, "WinBubble", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
         Next
-        ' The five slots are filled from indexes 0 to 4 directly, so the folder needs at least
-        ' five bitmaps.
+        ' The five slots are filled from indexes 0 to 4 directly; with fewer bitmaps the last
+        ' boxes are left empty.
         pctlogon.Image = imgBck(0)
         pctlogon.Tag = 0
 
@@ -102,6 +105,8 @@ Public Class frmBrowser
     End Sub
 
     Private Sub pctlogon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pctlogon.Click
+        ' An empty box, past the last bitmap, has nothing to choose.
+        If pctlogon.Image Is Nothing Then Exit Sub
         FrmMain.PictOEMlogo.Image = pctlogon.Image
         ' The file path is passed on through the main form's Tag, which the Select handler copies
         ' into TxtLogo.
@@ -110,6 +115,7 @@ Public Class frmBrowser
     End Sub
 
     Private Sub pctlogon2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pctlogon2.Click
+        If pctlogon2.Image Is Nothing Then Exit Sub
         FrmMain.PictOEMlogo.Image = pctlogon2.Image
         FrmMain.PictOEMlogo.Tag = imgBck(CInt(pctlogon2.Tag)).Tag.ToString
 
@@ -117,6 +123,7 @@ Public Class frmBrowser
     End Sub
 
     Private Sub pctlogon3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pctlogon3.Click
+        If pctlogon3.Image Is Nothing Then Exit Sub
         FrmMain.PictOEMlogo.Image = pctlogon3.Image
         FrmMain.PictOEMlogo.Tag = imgBck(CInt(pctlogon3.Tag)).Tag.ToString
 
@@ -124,6 +131,7 @@ Public Class frmBrowser
     End Sub
 
     Private Sub pctlogon4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pctlogon4.Click
+        If pctlogon4.Image Is Nothing Then Exit Sub
         FrmMain.PictOEMlogo.Image = pctlogon4.Image
         FrmMain.PictOEMlogo.Tag = imgBck(CInt(pctlogon4.Tag)).Tag.ToString
 
@@ -131,6 +139,7 @@ Public Class frmBrowser
     End Sub
 
     Private Sub pctlogon5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pctlogon5.Click
+        If pctlogon5.Image Is Nothing Then Exit Sub
         FrmMain.PictOEMlogo.Image = pctlogon5.Image
         FrmMain.PictOEMlogo.Tag = imgBck(CInt(pctlogon5.Tag)).Tag.ToString
 

@@ -201,29 +201,36 @@ Public Class frmSummary
             nodeList = xmlDoc.GetElementsByTagName("SoundDevice")
 
             ' The loop counts with index but reads with i. Both start at 0 and rise together.
-            For index = 0 To nodeList.Item(0).ChildNodes.Count - 1
+            ' Without a SoundDevice in dx.xml, Item(0) is Nothing and the section stays empty.
+            Try
+                For index = 0 To nodeList.Item(0).ChildNodes.Count - 1
 
-                'to recover element of XmlNodeList using Item.method() with index
-                values(0) = CStr(nodeList(0).ChildNodes(i).Name)
-                values(1) = CStr(nodeList(0).ChildNodes(i).InnerText)
-                lvitem = New ListViewItem(values) ' adds values to new row
-                Me.ListViewSummary.Items.Add(lvitem)
-                ' i must advance here because the For loop moves only index.
-                i += 1
-            Next
+                    'to recover element of XmlNodeList using Item.method() with index
+                    values(0) = CStr(nodeList(0).ChildNodes(i).Name)
+                    values(1) = CStr(nodeList(0).ChildNodes(i).InnerText)
+                    lvitem = New ListViewItem(values) ' adds values to new row
+                    Me.ListViewSummary.Items.Add(lvitem)
+                    ' i must advance here because the For loop moves only index.
+                    i += 1
+                Next
+            Catch ex As Exception
+            End Try
             Me.ListViewSummary.Items.Add("")
             Me.ListViewSummary.Items.Add("SOUND CAPTURE DEVICES")
             nodeList = xmlDoc.GetElementsByTagName("SoundCaptureDevice")
 
             ' This reuses i as the loop variable, so it restarts at 0 for the capture devices.
-            For i = 0 To nodeList.Item(0).ChildNodes.Count - 1
+            Try
+                For i = 0 To nodeList.Item(0).ChildNodes.Count - 1
 
-                'to recover element of XmlNodeList using Item.method() with index
-                values(0) = CStr(nodeList(0).ChildNodes(i).Name)
-                values(1) = CStr(nodeList(0).ChildNodes(i).InnerText)
-                lvitem = New ListViewItem(values) ' adds values to new row
-                Me.ListViewSummary.Items.Add(lvitem)
-            Next
+                    'to recover element of XmlNodeList using Item.method() with index
+                    values(0) = CStr(nodeList(0).ChildNodes(i).Name)
+                    values(1) = CStr(nodeList(0).ChildNodes(i).InnerText)
+                    lvitem = New ListViewItem(values) ' adds values to new row
+                    Me.ListViewSummary.Items.Add(lvitem)
+                Next
+            Catch ex As Exception
+            End Try
 
         ElseIf Me.Tag = "6" Then
             LoadList("MsInfo/Category[@name='System Summary']/Category[@name='Components']/Category[@name='Display']")

@@ -74,8 +74,9 @@ Public Class OemButtonTests
     End Sub
 
     <Fact>
-    Public Sub ApplyOnOlderWindowsWritesOemInfoIniAndTheLogo()
+    Public Sub ApplyOnOlderWindowsBacksUpTheOldLogoThenWritesOemInfoIniAndTheNewOne()
         Dim logo As String = TempLogo()
+        File.WriteAllBytes("/OEMlogo.bmp", {1, 2, 3})
         Dim productName As String = Read(Function() Main.Label17.Text)
         Run(Sub()
                 Main.Label17.Text = "Microsoft Windows XP"
@@ -85,7 +86,7 @@ Public Class OemButtonTests
                 Main.BtnApply.Enabled = True
             End Sub)
         Dim seen As New List(Of String)
-        WhenShown(Click("No", seen), Click("OK", seen))
+        WhenShown(Click("Yes", seen), Click("OK", seen))
         Try
             Run(Sub() Main.BtnApply.PerformClick())
             Assert.Equal({"OEM Information", "WinGuggle"}, seen)
@@ -93,10 +94,12 @@ Public Class OemButtonTests
             Assert.Equal("Manufacturer=XP Maker", ini(1))
             Assert.Equal("Line1=http://xp.example", ini(5))
             Assert.Equal(File.ReadAllBytes(logo), File.ReadAllBytes("/OEMlogo.bmp"))
+            Assert.Equal(New Byte() {1, 2, 3}, File.ReadAllBytes("/OEMlogo_orig.bmp"))
         Finally
             Run(Sub() Main.Label17.Text = productName)
             File.Delete("/OEMINFO.ini")
             File.Delete("/OEMlogo.bmp")
+            File.Delete("/OEMlogo_orig.bmp")
             File.Delete(logo)
             Run(Sub() Main.ReadOEMInfo())
         End Try

@@ -9,14 +9,18 @@ Public Class PickerTests
     End Sub
 
     <Fact>
-    Public Sub PickerPagesByFiveAndSelectsTheClickedLogo()
+    Public Sub PickerPagesByFiveThenShowsAFolderOfFewerAndSelectsTheClickedLogo()
         Dim pictures As String = Path.Combine(Path.GetTempPath(), "winguggle-pictures")
+        Dim few As String = Path.Combine(Path.GetTempPath(), "winguggle-few-pictures")
         Directory.CreateDirectory(pictures)
+        Directory.CreateDirectory(few)
         For i As Integer = 1 To 6
             Using picture As New Bitmap(4, 4)
                 picture.Save(Path.Combine(pictures, "logo" & i & ".bmp"), Imaging.ImageFormat.Bmp)
+                If i <= 2 Then picture.Save(Path.Combine(few, "logo" & i & ".bmp"), Imaging.ImageFormat.Bmp)
             End Using
         Next
+        File.WriteAllText(Path.Combine(few, "notes.bmp"), "not a bitmap")
         Run(Sub()
                 Main.TabControl1.SelectedTab = Main.TabPage2
                 Main.BtnAddOem.Text = "Add"
@@ -25,11 +29,14 @@ Public Class PickerTests
         Dim picker As WinGuggle.frmBrowser = Read(Function() Global.WinGuggle.My.MyProject.Forms.frmBrowser)
 
         ' "change the path": the folder dialog is answered OK with the folder already chosen.
+        Dim changePath = Sub(folder As String)
+                             Run(Sub()
+                                     picker.fBrowse.SelectedPath = folder
+                                     Raise(picker.LinkLabel1, "LinkClicked", New LinkLabelLinkClickedEventArgs(picker.LinkLabel1.Links(0)))
+                                 End Sub)
+                         End Sub
         WhenShown(Click("OK"))
-        Run(Sub()
-                picker.fBrowse.SelectedPath = pictures
-                Raise(picker.LinkLabel1, "LinkClicked", New LinkLabelLinkClickedEventArgs(picker.LinkLabel1.Links(0)))
-            End Sub)
+        changePath(pictures)
         Assert.Equal(0, Read(Function() picker.pctlogon.Tag))
         Assert.Equal(4, Read(Function() picker.pctlogon5.Tag))
 
@@ -38,12 +45,23 @@ Public Class PickerTests
         Run(Sub() picker.BtnLeft.PerformClick())
         Assert.Equal(0, Read(Function() picker.pctlogon.Tag))
 
+        ' Two bitmaps and a file that is none: the error is shown, the last three boxes are empty,
+        ' and a click on one of them chooses nothing.
+        Dim seen As New List(Of String)
+        WhenShown(Click("OK"), Click("OK", seen))
+        changePath(few)
+        Assert.Equal({"WinBubble"}, seen)
+        Assert.True(Read(Function() picker.pctlogon3.Image Is Nothing And picker.pctlogon5.Image Is Nothing))
+        Dim chosenBefore As Object = Read(Function() Main.PictOEMlogo.Tag)
+        Run(Sub() Raise(picker.pctlogon4, "Click"))
+        Assert.Equal(chosenBefore, Read(Function() Main.PictOEMlogo.Tag))
+
         Run(Sub()
                 Raise(picker.pctlogon2, "Click")
                 picker.BtnSet.PerformClick()
             End Sub)
         Dim chosen As String = Read(Function() CStr(picker.pctlogon2.Image.Tag))
-        Assert.StartsWith(pictures, chosen)
+        Assert.StartsWith(few, chosen)
         Assert.Equal(chosen, Read(Function() Main.TxtLogo.Text))
         Assert.True(Read(Function() Main.BtnApply.Enabled))
         Assert.Equal("Change", Read(Function() Main.BtnAddOem.Text))

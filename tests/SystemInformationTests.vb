@@ -35,6 +35,18 @@ Public Class SystemInformationTests
             "<Data><Item><![CDATA[Name]]></Item><Value><![CDATA[eth7]]></Value></Data>" &
             "</Category></Category></Category></Category></MsInfo>")
         File.WriteAllText(Folder & "dx.xml", "<DxDiag><LogicalDisks><LogicalDisk><DriveLetter>/data</DriveLetter></LogicalDisk></LogicalDisks></DxDiag>")
+        Assert.Equal({"Name=eth7"}, OpenCategory("Network Adapter"))
+    End Sub
+
+    <Fact>
+    Public Sub AudioOpensWithItsSoundSectionsEmptyWhenThereIsNoDxDiagReport()
+        File.WriteAllText(Folder & "sys.po", "<MsInfo/>")
+        File.Delete(Folder & "dx.xml")
+        Assert.Equal({"=", "SOUND DEVICES=", "=", "SOUND CAPTURE DEVICES="}, OpenCategory("Audio-Sound Device"))
+    End Sub
+
+    ''' <summary>Double-clicks the category and hands back the rows of the frmSummary it opens.</summary>
+    Private Function OpenCategory(ByVal category As String) As List(Of String)
         Dim rows As New List(Of String)
         WhenShown(Function(dialog As Form)
                       If Not TypeOf dialog Is WinGuggle.frmSummary Then Return False
@@ -46,9 +58,10 @@ Public Class SystemInformationTests
                   End Function)
         Run(Sub()
                 Main.TabControl1.SelectedTab = Main.TabPage4
-                Main.ListViewUtil.FindItemWithText("Network Adapter").Selected = True
+                Main.ListViewUtil.SelectedItems.Clear()
+                Main.ListViewUtil.FindItemWithText(category).Selected = True
                 Raise(Main.ListViewUtil, "DoubleClick")
             End Sub)
-        Assert.Equal({"Name=eth7"}, rows)
-    End Sub
+        Return rows
+    End Function
 End Class
