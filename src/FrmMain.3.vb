@@ -456,9 +456,9 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub BtnApply_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnApply.Click
-        ' Clears the same attributes on both files before saving, and waits for attrib so that the
-        ' saves below are not refused.
-        Shell("Attrib -r -h -s " & System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMlogo.bmp", vbHide, True)
+        ' Clears the same attributes on both files before saving. It waits for the second, as
+        ' SaveOEMXP writes that file at once; SaveOEMInfo waits for its own attrib on the logo.
+        Shell("Attrib -r -h -s " & System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMlogo.bmp", vbHide)
         Shell("Attrib -r -h -s " & System.Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMinfo.ini", vbHide, True)
         Application.DoEvents()
         Try
