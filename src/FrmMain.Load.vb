@@ -376,17 +376,17 @@ Partial Public Class FrmMain
     Private Function IsConnectionAvailable() As Boolean
         Dim dwFlags As Long
         If InternetGetConnectedState(dwFlags, 0) Then
-            If (dwFlags And 2) <> 0 Then
+            If (dwFlags And InetConnState.lan) <> 0 Then
                 ConnectionStateString = "LAN."
-            ElseIf (dwFlags And 1) <> 0 Then
+            ElseIf (dwFlags And InetConnState.modem) <> 0 Then
                 ConnectionStateString = "Modem."
-            ElseIf (dwFlags And 64) <> 0 Then
+            ElseIf (dwFlags And InetConnState.configured) <> 0 Then
                 ConnectionStateString = "Configured."
-            ElseIf (dwFlags And 4) <> 0 Then
+            ElseIf (dwFlags And InetConnState.proxy) <> 0 Then
                 ConnectionStateString = "Proxy"
-            ElseIf (dwFlags And 16) <> 0 Then
+            ElseIf (dwFlags And InetConnState.ras) <> 0 Then
                 ConnectionStateString = "RAS."
-            ElseIf (dwFlags And 32) <> 0 Then
+            ElseIf (dwFlags And InetConnState.offline) <> 0 Then
                 ConnectionStateString = "Offline."
             End If
         Else
