@@ -9,29 +9,23 @@ Partial Public Class FrmMain
             ' A zero handle means no icon could be taken from that file and index. In that case
             ' the picture keeps its current image.
             If hIcon.ToInt32 <> 0 Then
-                Dim icon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
                 Try
-                    Dim icon2 As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
-                    PictureRefresh.Image = icon2.ToBitmap
+                    PictureRefresh.Image = System.Drawing.Icon.FromHandle(hIcon).ToBitmap
                 Catch ex As Exception
                 End Try
             End If
             hIcon = ExtractIcon(IntPtr.Zero, "%windir%\System32\imageres.dll", 23)
             If hIcon.ToInt32 <> 0 Then
-                Dim icon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
                 Try
-                    Dim icon2 As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
-                    PictureSave.Image = icon2.ToBitmap
+                    PictureSave.Image = System.Drawing.Icon.FromHandle(hIcon).ToBitmap
                 Catch ex As Exception
                 End Try
 
             End If
             hIcon = ExtractIcon(IntPtr.Zero, "%windir%\System32\imageres.dll", 174)
             If hIcon.ToInt32 <> 0 Then
-                Dim icon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
                 Try
-                    Dim icon2 As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
-                    PictureOpen.Image = icon2.ToBitmap
+                    PictureOpen.Image = System.Drawing.Icon.FromHandle(hIcon).ToBitmap
                 Catch ex As Exception
                 End Try
 
@@ -149,10 +143,8 @@ Partial Public Class FrmMain
 
                 hIcon = ExtractIcon(IntPtr.Zero, "%windir%\System32\shell32.dll", 146)
                 If hIcon.ToInt32 <> 0 Then
-                    Dim icon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
                     Try
-                        Dim icon2 As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
-                        PictureRefresh.Image = icon2.ToBitmap
+                        PictureRefresh.Image = System.Drawing.Icon.FromHandle(hIcon).ToBitmap
                     Catch ex As Exception
                     End Try
                 End If
