@@ -118,13 +118,11 @@ Partial Public Class FrmMain
     End Function
     Public Sub OpenOEMXP(ByVal StrFilename As String)
         Dim LoopStr As String
-        Dim Filename As String
         Dim objReader As StreamReader
         ' LoopNo is Static, so it keeps its count between calls. It goes back to 0 only after the
         ' read loop ends, including by Exit Do.
         Static LoopNo As Integer = 0
-        Filename = StrFilename
-        Shell("Attrib -r -h -s " & Filename, vbHide)
+        Shell("Attrib -r -h -s " & StrFilename, vbHide)
         Try
 
             TxtWebsite.Enabled = True
@@ -132,10 +130,10 @@ Partial Public Class FrmMain
             TxtTime.Enabled = True
             BtnSupport.Visible = False
 
-            If File.Exists(Filename) Then
+            If File.Exists(StrFilename) Then
 
 
-                objReader = New StreamReader(Filename)
+                objReader = New StreamReader(StrFilename)
                 Do While objReader.Peek() <> -1
                     LoopStr = objReader.ReadLine()
                     LoopNo += 1

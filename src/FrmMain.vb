@@ -7,12 +7,10 @@ Partial Public Class FrmMain
     Private ConnectionStateString As String
 
     Public Sub SaveOEMorig(ByVal Sfilename As String, ByVal OEMLOGO As String, ByVal OEMMANUFACTURER As String, ByVal COMPMODEL As String, ByVal OEMWEBSITE As String, ByVal OEMTIME As String, ByVal OEMPHONE As String, ByVal OEMLOGOB As String)
-        Dim filename As String
-        filename = Sfilename
         Try
             ' FileMode.Create truncates an existing file on open, so old contents are lost even if
             ' a later write fails.
-            Dim fs As FileStream = New FileStream(filename, FileMode.Create, FileAccess.ReadWrite)
+            Dim fs As FileStream = New FileStream(Sfilename, FileMode.Create, FileAccess.ReadWrite)
             Dim fsw As StreamWriter = New StreamWriter(fs)
             ' Positional layout: header, six values one per line, then "1". A value containing a
             ' line break shifts every later line.
