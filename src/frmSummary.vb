@@ -44,14 +44,14 @@ Public Class frmSummary
                     ' and the exception ends the loop, keeping the rows already added.
                     For index = 0 To 25
                         'to recover element of XmlNodeList using Item.method() with index
-                        ItemLine = CStr(nodeList(0).ChildNodes(i).Item("Item").InnerXml)
+                        ItemLine = nodeList(0).ChildNodes(i).Item("Item").InnerXml
                         ' InnerXml begins with the 9-character "<![CDATA[" marker, and the text
                         ' runs up to "]]>". For "<![CDATA[Name]]>", IndexOf gives 13, so 4
                         ' characters give "Name". Without the CDATA wrapper IndexOf gives -1 and
                         ' Substring throws, ending the loop.
                         values(0) = ItemLine.Substring(9, ItemLine.IndexOf("]]>") - 9)
 
-                        ValueLine = CStr(nodeList(0).ChildNodes(i).Item("Value").InnerXml)
+                        ValueLine = nodeList(0).ChildNodes(i).Item("Value").InnerXml
                         values(1) = ValueLine.Substring(9, ValueLine.IndexOf("]]>") - 9)
                         lvitem = New ListViewItem(values) ' adds values to new row
                         Me.ListViewSummary.Items.Add(lvitem)
@@ -90,13 +90,13 @@ Public Class frmSummary
                     For index = 0 To 25
                         'to recover element of XmlNodeList specifying node path in recover method 
                         'to recover element of XmlNodeList using Item.method() with index
-                        CODECNameLine = CStr(nodeList(0).ChildNodes(i).Item("CODEC").InnerXml)
+                        CODECNameLine = nodeList(0).ChildNodes(i).Item("CODEC").InnerXml
                         values(0) = CODECNameLine.Substring(9, CODECNameLine.IndexOf("]]>") - 9)
 
-                        ManufacturerLine = CStr(nodeList(0).ChildNodes(i).Item("Manufacturer").InnerXml)
+                        ManufacturerLine = nodeList(0).ChildNodes(i).Item("Manufacturer").InnerXml
                         values(1) = ManufacturerLine.Substring(9, ManufacturerLine.IndexOf("]]>") - 9)
 
-                        DescriptionLine = CStr(nodeList(0).ChildNodes(i).Item("Description").InnerXml)
+                        DescriptionLine = nodeList(0).ChildNodes(i).Item("Description").InnerXml
                         values(2) = DescriptionLine.Substring(9, DescriptionLine.IndexOf("]]>") - 9)
                         lvitem = New ListViewItem(values) ' adds values to new row
                         Me.ListViewSummary.Items.Add(lvitem)
@@ -131,13 +131,13 @@ Public Class frmSummary
                     For index = 0 To 25
                         'to recover element of XmlNodeList specifying node path in recover method 
                         'to recover element of XmlNodeList using Item.method() with index
-                        CODECNameLine = CStr(nodeList(0).ChildNodes(i).Item("CODEC").InnerXml)
+                        CODECNameLine = nodeList(0).ChildNodes(i).Item("CODEC").InnerXml
                         values(0) = CODECNameLine.Substring(9, CODECNameLine.IndexOf("]]>") - 9)
 
-                        ManufacturerLine = CStr(nodeList(0).ChildNodes(i).Item("Manufacturer").InnerXml)
+                        ManufacturerLine = nodeList(0).ChildNodes(i).Item("Manufacturer").InnerXml
                         values(1) = ManufacturerLine.Substring(9, ManufacturerLine.IndexOf("]]>") - 9)
 
-                        DescriptionLine = CStr(nodeList(0).ChildNodes(i).Item("Description").InnerXml)
+                        DescriptionLine = nodeList(0).ChildNodes(i).Item("Description").InnerXml
                         values(2) = DescriptionLine.Substring(9, DescriptionLine.IndexOf("]]>") - 9)
                         lvitem = New ListViewItem(values) ' adds values to new row
                         Me.ListViewSummary.Items.Add(lvitem)
@@ -166,8 +166,8 @@ Public Class frmSummary
                     For i = 0 To nodeList.Item(0).ChildNodes.Count - 1
 
                         'to recover element of XmlNodeList using Item.method() with index
-                        values2(0) = CStr(nodeList(0).ChildNodes(i).Name)
-                        values2(1) = CStr(nodeList(0).ChildNodes(i).InnerText)
+                        values2(0) = nodeList(0).ChildNodes(i).Name
+                        values2(1) = nodeList(0).ChildNodes(i).InnerText
                         lvitem = New ListViewItem(values2) ' adds values to new row
                         Me.ListViewSummary.Items.Add(lvitem)
                     Next
@@ -206,8 +206,8 @@ Public Class frmSummary
                 For index = 0 To nodeList.Item(0).ChildNodes.Count - 1
 
                     'to recover element of XmlNodeList using Item.method() with index
-                    values(0) = CStr(nodeList(0).ChildNodes(i).Name)
-                    values(1) = CStr(nodeList(0).ChildNodes(i).InnerText)
+                    values(0) = nodeList(0).ChildNodes(i).Name
+                    values(1) = nodeList(0).ChildNodes(i).InnerText
                     lvitem = New ListViewItem(values) ' adds values to new row
                     Me.ListViewSummary.Items.Add(lvitem)
                     ' i must advance here because the For loop moves only index.
@@ -224,8 +224,8 @@ Public Class frmSummary
                 For i = 0 To nodeList.Item(0).ChildNodes.Count - 1
 
                     'to recover element of XmlNodeList using Item.method() with index
-                    values(0) = CStr(nodeList(0).ChildNodes(i).Name)
-                    values(1) = CStr(nodeList(0).ChildNodes(i).InnerText)
+                    values(0) = nodeList(0).ChildNodes(i).Name
+                    values(1) = nodeList(0).ChildNodes(i).InnerText
                     lvitem = New ListViewItem(values) ' adds values to new row
                     Me.ListViewSummary.Items.Add(lvitem)
                 Next
@@ -283,7 +283,7 @@ Public Class frmSummary
 
 
                     'to recover element of XmlNodeList using Item.method() with index
-                    values(0) = CStr(nodeList(0).ChildNodes(index).Name.ToUpper)
+                    values(0) = nodeList(0).ChildNodes(index).Name.ToUpper
                     values(1) = ""
                     Dim lvitem As ListViewItem = New ListViewItem(values) ' adds values to new row
                     Me.ListViewSummary.Items.Add(lvitem)
@@ -340,12 +340,12 @@ Public Class frmSummary
                 ' resulting exception is caught.
                 For index = 0 To 49
                     'to recover element of XmlNodeList using Item.method() with index
-                    ItemLine = CStr(nodeList(0).ChildNodes(i).Item("Item").InnerXml)
+                    ItemLine = nodeList(0).ChildNodes(i).Item("Item").InnerXml
                     ' This strips the 9-character "<![CDATA[" prefix and the "]]>" suffix, in the
                     ' same way as the Tag "1" branch.
                     values(0) = ItemLine.Substring(9, ItemLine.IndexOf("]]>") - 9)
 
-                    ValueLine = CStr(nodeList(0).ChildNodes(i).Item("Value").InnerXml)
+                    ValueLine = nodeList(0).ChildNodes(i).Item("Value").InnerXml
                     values(1) = ValueLine.Substring(9, ValueLine.IndexOf("]]>") - 9)
                     lvitem = New ListViewItem(values) ' adds values to new row
                     Me.ListViewSummary.Items.Add(lvitem)
