@@ -93,7 +93,7 @@ Public Class frmBrowser
     End Sub
 
 
-    Private Sub frmPictureBrowser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBrowser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Starts from the shared default account pictures under the common application data
         ' folder.
         LoadPictures(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Microsoft\User Account Pictures\Default Pictures\")
@@ -185,16 +185,15 @@ Public Class frmBrowser
     End Sub
 
     Private Sub BtnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowse.Click
-        Dim resultd As Integer = 0
+        Dim result As DialogResult
 
         Try
 
             FrmMain.OpenFileDg.FileName = "*.bmp"
             FrmMain.OpenFileDg.Filter = "Bitmap files|*.bmp"
             If LCase(FrmMain.BtnAddOem.Text) = "change" Then
-                resultd = FrmMain.OpenFileDg.ShowDialog
-                ' A result of 1 is DialogResult.OK.
-                If resultd = 1 Then
+                result = FrmMain.OpenFileDg.ShowDialog
+                If result = System.Windows.Forms.DialogResult.OK Then
                     If (FrmMain.OpenFileDg.CheckFileExists) Or (FrmMain.OpenFileDg.CheckPathExists) Then
                         FrmMain.TxtLogo.Text = FrmMain.OpenFileDg.FileName
                         FrmMain.PictOEMlogo.ImageLocation = FrmMain.TxtLogo.Text
@@ -227,8 +226,8 @@ Public Class frmBrowser
             ElseIf LCase(FrmMain.BtnAddOem.Text) = "add" Then
 
 
-                resultd = FrmMain.OpenFileDg.ShowDialog
-                If resultd = 1 Then
+                result = FrmMain.OpenFileDg.ShowDialog
+                If result = System.Windows.Forms.DialogResult.OK Then
                     FrmMain.TxtLogo.Text = FrmMain.OpenFileDg.FileName
                     FrmMain.PictOEMlogo.ImageLocation = FrmMain.TxtLogo.Text
                     FrmMain.BtnApply.Enabled = False
