@@ -51,9 +51,9 @@ Public Class frmPictureBrowser
     End Sub
 
     Private Sub frmPictureBrowser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim bfi As System.IO.FileInfo
-        Dim dimgg As DirectoryInfo
-        Dim Wfi() As System.IO.FileInfo
+        Dim fi As System.IO.FileInfo
+        Dim di As DirectoryInfo
+        Dim aryFi() As System.IO.FileInfo
         Dim Path As String
         ' The Default Pictures subfolder is tried first, and its parent is the fallback when it
         ' does not exist.
@@ -62,15 +62,15 @@ Public Class frmPictureBrowser
             Path = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Microsoft\User Account Pictures\"
         End If
         Try
-            dimgg = New DirectoryInfo(Path)
-            Wfi = dimgg.GetFiles("*.bmp")
+            di = New DirectoryInfo(Path)
+            aryFi = di.GetFiles("*.bmp")
             ' imgcc is 0 on the first load, so the array ends up exactly the size of the file
             ' list. With no bitmaps it becomes empty, imgBck(0) throws, and the boxes stay blank.
-            ReDim Preserve imgBck(imgcc + Wfi.GetUpperBound(0))
-            For Each bfi In Wfi
+            ReDim Preserve imgBck(imgcc + aryFi.GetUpperBound(0))
+            For Each fi In aryFi
                 ' Image.FromFile keeps each bitmap file open for as long as the image lives.
-                imgBck(imgcc) = Image.FromFile(bfi.FullName)
-                imgBck(imgcc).Tag = bfi.FullName
+                imgBck(imgcc) = Image.FromFile(fi.FullName)
+                imgBck(imgcc).Tag = fi.FullName
 
                 imgcc += 1
             Next
@@ -161,16 +161,14 @@ Public Class frmPictureBrowser
     End Sub
 
     Private Sub BtnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowse.Click
-        Dim OE As Integer
+        Dim result As DialogResult
         Try
-            OE = 0
             FrmMain.OpenFileDg.FileName = "*.bmp"
             FrmMain.OpenFileDg.Filter = "Bitmap files|*.bmp"
             ' Cancelling the file dialog in "change" mode offers to remove the logo instead.
             If LCase(FrmMain.BtnAddOem.Text) = "change" Then
-                OE = FrmMain.OpenFileDg.ShowDialog()
-                ' A ShowDialog result of 1 is DialogResult.OK.
-                If OE = 1 Then
+                result = FrmMain.OpenFileDg.ShowDialog()
+                If result = DialogResult.OK Then
                     If FrmMain.OpenFileDg.CheckFileExists Or FrmMain.OpenFileDg.CheckPathExists Then
                         FrmMain.TxtLogo.Text = FrmMain.OpenFileDg.FileName
                         FrmMain.PictOEMlogo.ImageLocation = FrmMain.TxtLogo.Text
@@ -194,8 +192,8 @@ Public Class frmPictureBrowser
                     End If
                 End If
             ElseIf LCase(FrmMain.BtnAddOem.Text) = "add" Then
-                OE = FrmMain.OpenFileDg.ShowDialog()
-                If OE = 1 Then
+                result = FrmMain.OpenFileDg.ShowDialog()
+                If result = DialogResult.OK Then
                     FrmMain.TxtLogo.Text = FrmMain.OpenFileDg.FileName
                     FrmMain.PictOEMlogo.ImageLocation = FrmMain.TxtLogo.Text
                     FrmMain.BtnApply.Enabled = False
