@@ -230,9 +230,9 @@ Partial Public Class FrmMain
                     Dim HourSet As String = ""
                     Dim LogoSetW7 As String = ""
 
-                    ManSet = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "logo_orig", Nothing)
-                    ModSet = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Manufacturer_orig", Nothing)
-                    LogoSet = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Model_orig", Nothing)
+                    LogoSet = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "logo_orig", Nothing)
+                    ManSet = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Manufacturer_orig", Nothing)
+                    ModSet = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Model_orig", Nothing)
                     AddressSet = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "SupportURL_orig", Nothing)
                     HourSet = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "SupportHours_orig", Nothing)
                     phoneSet = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "SupportPhone_orig", Nothing)
@@ -242,7 +242,7 @@ Partial Public Class FrmMain
                     ' precedence. The text boxes are saved as the backup only when none of the
                     ' seven *_orig values exists.
                     If ((My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "logo_orig", Nothing) IsNot Nothing) Or (My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Manufacturer_orig", Nothing) IsNot Nothing) Or (My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Model_orig", Nothing) IsNot Nothing) Or (My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "SupportURL_orig", Nothing) IsNot Nothing) Or (My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "SupportHours_orig", Nothing) IsNot Nothing) Or (My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "SupportPhone_orig", Nothing) IsNot Nothing) Or (My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winsat\WindowsExperienceIndexOemInfo", "Logo_orig", Nothing) IsNot Nothing)) Then
-                        SaveOEMorig(AppDomain.CurrentDomain.BaseDirectory & "oem.ini", ManSet, ModSet, LogoSet, AddressSet, HourSet, phoneSet, "1")
+                        SaveOEMorig(AppDomain.CurrentDomain.BaseDirectory & "oem.ini", LogoSet, ManSet, ModSet, AddressSet, HourSet, phoneSet, "1")
                     Else
                         SaveOEMorig(AppDomain.CurrentDomain.BaseDirectory & "oem.ini", TxtLogo.Text, TxtManufacturer.Text, TxtModel.Text, TxtWebsite.Text, TxtTime.Text, TxtPhone.Text, "1")
                     End If
